@@ -1,0 +1,4 @@
+Imports System.Data.OleDb
+
+Partial Friend NotInheritable Class clsinmate
+End Class
