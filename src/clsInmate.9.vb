@@ -10,7 +10,7 @@ Partial Friend NotInheritable Class clsinmate
     ''' <param name="scConnection">sql connection</param>
     ''' <param name="intimsurn">inmate id</param>
     ''' <param name="aspParams">one or more parameters to update</param>
-    Friend Overloads Shared Sub Update(ByVal scConnection As SqlConnection, ByVal intimsurn As Integer, ByVal ParamArray aspParams() As SqlParameter)
+    Friend Shared Sub Update(ByVal scConnection As SqlConnection, ByVal intimsurn As Integer, ByVal ParamArray aspParams() As SqlParameter)
         Try
             ' The command builder writes its UPDATE from this SELECT, so only these columns can be
             ' changed. It also needs a key or unique column in the list.
