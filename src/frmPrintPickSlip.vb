@@ -89,4 +89,35 @@ Public Class frmPrintPickSlip
 
     End Sub
 
+    ''' <summary>
+    ''' Prints the slip's items to the pick-slip printer with the prisoner, block, order numbers
+    ''' and total of items that the screen shows.
+    ''' </summary>
+    Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        Try
+            Dim dsReport As New dsPickSlipReport
+            Dim intTotalItem As Integer = 0
+            For Each r As DataRow In CType(gridDetail.DataSource, DataTable).Rows
+                Dim row As dsPickSlipReport.OrderDetailRow = dsReport.OrderDetail.NewOrderDetailRow
+                row.ProductName = r("Description")
+                row.Qty = r("Quantity")
+                dsReport.OrderDetail.AddOrderDetailRow(row)
+                intTotalItem += row.Qty
+            Next
+            Using frmReport As New frmReportViewer("PickSlip.rpt", dsReport, g_AppSettings.PickslipPrinter, "", lblBlock.Text, "", _
+                                                   lblPrisonerName.Text, "", rtbOrderNo.Text, intTotalItem.ToString)
+                frmReport.PrintReport()
+            End Using
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Back closes the window that shows this screen.
+    ''' </summary>
+    Private Sub btnBack_Click(sender As Object, e As EventArgs) Handles btnBack.Click
+        Me.ParentForm.Close()
+    End Sub
+
 End Class

@@ -15,12 +15,12 @@ Public Class frmSettings
 #Region "Scanner Test"
 
     'Open the scanner
-    Private Sub btnScannerOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScannerOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScannerOpen.Click
         OpenScannerTest()
     End Sub
 
     'Close the scanner
-    Private Sub btnScannerClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScannerClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScannerClose.Click
         CloseScannerTest()
     End Sub
 
@@ -278,7 +278,7 @@ Public Class frmSettings
         Return -1
     End Function
 
-    Private Sub btnScannerCommandSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub btnScannerCommandSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnScannerCommandSend.Click
 
         Try
             Select Case cmbScannerTestCommand.Text

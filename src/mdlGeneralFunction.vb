@@ -18,4 +18,27 @@ Module mdlGeneralFunction
         End If
     End Sub
 
+    ''' <summary>
+    ''' The program's folder; the report viewers find their reports under its Reports folder.
+    ''' </summary>
+    Friend Function GetAppPath() As String
+        Return Application.StartupPath
+    End Function
+
+    ''' <summary>
+    ''' Runs a query with its parameters on the given database and returns the rows it reads.
+    ''' </summary>
+    Friend Function FillDataTable(ByVal strConnection As String, ByVal strSQL As String, ByVal ParamArray aspParams() As SqlClient.SqlParameter) As DataTable
+        Dim dt As New DataTable
+        Using cn As New SqlClient.SqlConnection(strConnection)
+            Using cmd As New SqlClient.SqlCommand(strSQL, cn)
+                cmd.Parameters.AddRange(aspParams)
+                Using da As New SqlClient.SqlDataAdapter(cmd)
+                    da.Fill(dt)
+                End Using 'da
+            End Using 'cmd
+        End Using 'cn
+        Return dt
+    End Function
+
 End Module

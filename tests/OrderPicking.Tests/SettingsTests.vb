@@ -53,4 +53,103 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
+    ''' <summary>
+    ''' Clicks Test Connection of the CMS database group and returns the messages it shows.
+    ''' </summary>
+    Private Shared Function TestConnection(ByVal settings As frmSettings) As List(Of String)
+        Return Ui.WithDialogs(Sub() settings.butDatabaseTest.PerformClick())
+    End Function
+
+    <Fact>
+    Public Sub TestConnectionNamesEachEmptyFieldAndFocusesIt()
+        Ui.Run(Sub()
+                   Using settings As New frmSettings
+                       settings.Show()
+                       settings.tcTab.SelectedTab = settings.tpDatabase
+                       Dim fields As Control() = {settings.cmbDatabaseServer, settings.txtDatabaseUsername, settings.txtDatabasePassword, settings.cmbDatabaseDatastore}
+                       Dim messages As String() = {"Please select a server.", "Please enter a username.", "Please enter a password.", "Please select a data store."}
+                       For i As Integer = 0 To fields.Length - 1
+                           For Each field As Control In fields
+                               field.Text = "x"
+                           Next
+                           fields(i).Text = ""
+                           Assert.Equal({messages(i)}, TestConnection(settings))
+                           Assert.True(fields(i).Focused)
+                       Next
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TestConnectionShowsTheErrorOrSuccess()
+        Ui.Run(Sub()
+                   Using settings As New frmSettings
+                       settings.Show()
+                       settings.tcTab.SelectedTab = settings.tpDatabase
+                       settings.cmbDatabaseServer.Text = "127.0.0.1,14330"
+                       settings.txtDatabaseUsername.Text = "orderpicking"
+                       settings.cmbDatabaseDatastore.Text = "SyrovanCMS"
+                       settings.txtDatabasePassword.Text = "wrong"
+                       Assert.Contains("Login failed for user 'orderpicking'", TestConnection(settings).Single())
+                       settings.txtDatabasePassword.Text = "orderpicking"
+                       Assert.Equal({"Connection successful!"}, TestConnection(settings))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReloadListsTheInstalledPrintersAndSelectsTheSavedOne()
+        Ui.Run(Sub()
+                   Using settings As New frmSettings
+                       settings.Show()
+                       settings.tcTab.SelectedTab = settings.tpScanner
+                       g_AppSettings.PickslipPrinter = "SealLabel"
+                       settings.cmbPrinterCMSPickSlipName.Items.Clear()
+                       settings.btnReloadPrinterCMSPickSlip.PerformClick()
+                       Dim installed = Drawing.Printing.PrinterSettings.InstalledPrinters.Cast(Of String)()
+                       Assert.Equal(installed, settings.cmbPrinterCMSPickSlipName.Items.Cast(Of String)())
+                       Assert.Equal("SealLabel", settings.cmbPrinterCMSPickSlipName.Text)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ScannerTestOpensThePortSendsACommandAndCloses()
+        Dim device As New IO.FileStream("/tmp/scanner-device", IO.FileMode.Open, IO.FileAccess.Read)
+        Ui.Run(Sub()
+                   Using settings As New frmSettings
+                       settings.Show()
+                       settings.tcTab.SelectedTab = settings.tpScanner
+                       settings.btnReloadPortScr1.PerformClick()
+                       settings.cmbScannerComPort1.Text = "/dev/ttyUSB9"
+                       Assert.Empty(Ui.WithDialogs(Sub() settings.btnScannerOpen.PerformClick()))
+                       Assert.False(settings.btnScannerOpen.Enabled)
+                       settings.cmbScannerTestCommand.Text = "DisableScanner"
+                       settings.btnScannerCommandSend.PerformClick()
+                       settings.btnScannerClose.PerformClick()
+                       Assert.True(settings.btnScannerOpen.Enabled)
+                   End Using
+               End Sub)
+        Dim received(0) As Byte
+        Dim read = device.ReadAsync(received, 0, 1)
+        Assert.True(read.Wait(5000))
+        Assert.Equal(AscW("D"), CInt(received(0)))
+        device.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ScannerOpenOnAPortThatCannotOpenShowsTheErrorAndStaysClosed()
+        Ui.Run(Sub()
+                   Using settings As New frmSettings
+                       settings.Show()
+                       settings.tcTab.SelectedTab = settings.tpScanner
+                       settings.cmbScannerComPort1.Text = "Disabled"
+                       Dim messages = Ui.WithDialogs(Sub() settings.btnScannerOpen.PerformClick())
+                       Assert.Equal({"No such file or directory"}, messages)
+                       Assert.True(settings.btnScannerOpen.Enabled)
+                       Assert.False(settings.btnScannerClose.Enabled)
+                   End Using
+               End Sub)
+    End Sub
+
 End Class
