@@ -113,6 +113,24 @@ Public Class OrderHistoryTests
     End Sub
 
     <Fact>
+    Public Sub ClickingARowAfterSelectAllLeavesOnlyThatRowToPrint()
+        Ui.Run(Sub()
+                   Using form As New frmOrderHistory
+                       form.Show()
+                       Search(form, 0)
+                       form.chkSelectAll.Checked = True
+                       Dim click As MethodInfo = GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+                       click.Invoke(Grid(form), {New DataGridViewCellEventArgs(3, 1)})
+                       Assert.False(form.chkSelectAll.Checked)
+                       Ui.WithDialogs(Sub() ClickItem(form, "Print Receipt"), leaveOpen:=True)
+                   End Using
+               End Sub)
+        Dim printed As String = Spool.Printed("PickSlip")
+        Assert.Contains("Parameter SlipNo = S2", printed)
+        Assert.DoesNotContain("Parameter SlipNo = S1", printed)
+    End Sub
+
+    <Fact>
     Public Sub DoubleClickingARowShowsItsSlipWhosePrintReceiptPrintsIt()
         Dim shown As String = Nothing
         Ui.Run(Sub()
