@@ -58,18 +58,6 @@ Namespace CrystalDecisions.CrystalReports.Engine
             AddTable(dataView)
         End Sub
 
-        Public Sub SetDataSource(ByVal dataTable As DataTable)
-            SetDataSource(New DataView(dataTable))
-        End Sub
-
-        Public Sub SetDataSource(ByVal dataSet As DataSet)
-            CheckNotDisposed()
-            m_data.Clear()
-            For Each t As DataTable In dataSet.Tables
-                AddTable(New DataView(t))
-            Next
-        End Sub
-
         ''' <summary>Returns the subreport of that name, made on first use and kept by this report.</summary>
         Public Function OpenSubreport(ByVal subreportName As String) As ReportDocument
             CheckNotDisposed()

@@ -32,13 +32,10 @@ Namespace CrystalDecisions.Shared
 
     Public Enum PaperSize
         DefaultPaperSize = 0
-        PaperLetter
-        PaperA4
     End Enum
 
     Public Enum PaperOrientation
         DefaultPaperOrientation = 0
-        Portrait
         Landscape
     End Enum
 

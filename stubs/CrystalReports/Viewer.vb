@@ -11,7 +11,6 @@ Namespace CrystalDecisions.Windows.Forms
     Public Enum ToolPanelViewType
         None = 0
         GroupTree
-        ParameterPanel
     End Enum
 
     Public Class CrystalReportViewer

@@ -205,15 +205,14 @@ Namespace Infragistics.Win.UltraWinGrid
             MyBase.OnCellClick(e)
             If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse e.RowIndex >= MyBase.Rows.Count Then Return
             Activate(e.RowIndex, e.ColumnIndex)
-            Dim row As UltraGridRow = Wrap(MyBase.Rows(e.RowIndex))
-            RaiseEvent ClickCell(Me, New ClickCellEventArgs(row.Cells(KeyOf(Columns(e.ColumnIndex)))))
+            RaiseEvent ClickCell(Me, New ClickCellEventArgs())
         End Sub
 
         Protected Overrides Sub OnCellDoubleClick(e As DataGridViewCellEventArgs)
             MyBase.OnCellDoubleClick(e)
             If e.RowIndex < 0 OrElse e.RowIndex >= MyBase.Rows.Count Then Return
             Activate(e.RowIndex, e.ColumnIndex)
-            RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs(Wrap(MyBase.Rows(e.RowIndex))))
+            RaiseEvent DoubleClickRow(Me, New DoubleClickRowEventArgs())
         End Sub
     End Class
 
@@ -606,20 +605,10 @@ Namespace Infragistics.Win.UltraWinGrid
 
     Public Class ClickCellEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Cell As UltraGridCell
-
-        Public Sub New(cell As UltraGridCell)
-            Me.Cell = cell
-        End Sub
     End Class
 
     Public Class DoubleClickRowEventArgs
         Inherits EventArgs
-        Public ReadOnly Property Row As UltraGridRow
-
-        Public Sub New(row As UltraGridRow)
-            Me.Row = row
-        End Sub
     End Class
 
     Public Class CancelablePrintPreviewEventArgs
