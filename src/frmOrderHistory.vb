@@ -383,8 +383,8 @@ Public Class frmOrderHistory
         Cursor = Cursors.Default
 
         If Not (m_WatingStatus Is Nothing) Then
-            m_WatingStatus.Dispose()
             m_WatingStatus.Close()
+            m_WatingStatus.Dispose()
         End If
 
     End Sub
