@@ -41,6 +41,8 @@ Public Class frmMenu
 
     Private Sub btnOrderHistory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOrderHistory.Click
         Using frm As New frmOrderHistory
+            ' Its own form has no frame: this one gives it a close box that leads back here.
+            frm.FormBorderStyle = FormBorderStyle.FixedSingle
             frm.ShowDialog()
         End Using
     End Sub

@@ -51,6 +51,20 @@ Public Class OrderHistoryTests
     End Sub
 
     <Fact>
+    Public Sub TheMenuOpensOrderHistoryInAFrameWhoseCloseBoxLeadsBack()
+        Ui.Run(Sub()
+                   Using menu As New frmMenu
+                       menu.Show()
+                       Dim framed As Boolean
+                       Ui.WithDialogs(Sub() menu.btnOrderHistory.PerformClick(),
+                                      Sub(f) framed = f.FormBorderStyle <> FormBorderStyle.None AndAlso f.ControlBox)
+                       Assert.True(framed)
+                       Assert.True(menu.Enabled)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SearchShowsEachSlipOfTheBlockWithItsSpendLessRefunds()
         Ui.Run(Sub()
                    Using form As New frmOrderHistory
@@ -97,6 +111,8 @@ Public Class OrderHistoryTests
                        form.chkSelectAll.Checked = True
                        Dim dialogs = Ui.WithDialogs(Sub() ClickItem(form, "Print Receipt"), leaveOpen:=True)
                        Assert.Equal({"Please wait"}, dialogs)
+                       ' The screen is usable again once the dialog has gone.
+                       ClickItem(form, "Delivery Print Report History")
                    End Using
                End Sub)
         Dim printed As String = Spool.Printed("PickSlip")
@@ -110,6 +126,7 @@ Public Class OrderHistoryTests
                       "Row: ItemDesc=Soap; Quantity=1; Price=2",
                       "Row: ItemDesc=Weekly News; Quantity=1; Price=3"}, items)
         Assert.Contains("Parameter SlipNo = S2", printed)
+        Assert.Contains("Parameter TotalSpend = $10.50", Spool.Printed("DeliveryReport"))
     End Sub
 
     <Fact>
