@@ -89,7 +89,7 @@ Class clsScanner
     End Sub
     Public Sub EmitGoodRead()
         Try
-            If m_spComPort IsNot Nothing AndAlso m_spComPort.IsOpen Then m_spComPort.Write("#@101008<CR>")
+            If m_spComPort IsNot Nothing AndAlso m_spComPort.IsOpen Then m_spComPort.Write("#@101008" & vbCr)
         Catch ex As Exception
 
         End Try
@@ -97,8 +97,8 @@ Class clsScanner
     Public Sub EmitErrorBeep()
         Try
             If m_spComPort IsNot Nothing AndAlso m_spComPort.IsOpen Then
-                m_spComPort.Write("#@////<CR>")
-                m_spComPort.Write("#@109999<CR>")
+                m_spComPort.Write("#@////" & vbCr)
+                m_spComPort.Write("#@109999" & vbCr)
             End If
         Catch ex As Exception
 

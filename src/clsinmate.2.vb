@@ -273,11 +273,9 @@ Partial Friend NotInheritable Class clsinmate
                     Else
                         sqlCommand.Parameters.Add("@sex", SqlDbType.VarChar).Value = strsex
                     End If
-                    ' These two skip the Nothing check. intdependenciesnum is a plain Integer, so
-                    ' a number is always stored, with 0 when the caller has no count.
-                    ' strdependencies is assigned as given, so callers must pass a string for it:
-                    ' Nothing would leave @dependencies without a value and the insert would fail.
-                    sqlCommand.Parameters.Add("@dependencies", SqlDbType.VarChar).Value = strdependencies
+                    sqlCommand.Parameters.Add("@dependencies", SqlDbType.VarChar).Value = If(strdependencies, CObj(DBNull.Value))
+                    ' intdependenciesnum is a plain Integer, so a number is always stored, with 0
+                    ' when the caller has no count.
                     sqlCommand.Parameters.Add("@dependenciesnum", SqlDbType.Int).Value = intdependenciesnum
                     If strothernames1 Is Nothing Then
                         sqlCommand.Parameters.Add("@othernames1", SqlDbType.VarChar).Value = DBNull.Value
@@ -738,11 +736,8 @@ Partial Friend NotInheritable Class clsinmate
                     Else
                         sqlCommand.Parameters.Add("@csrasignoffduedate", SqlDbType.DateTime).Value = dtcsrasignoffduedate
                     End If
-                    ' Like @dependencies, these two are assigned without a Nothing check. Callers
-                    ' must pass a string for both, or @csrasinglecell or @csrarisktype goes unsent
-                    ' and the insert fails.
-                    sqlCommand.Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = strcsrasinglecell
-                    sqlCommand.Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = strcsrarisktype
+                    sqlCommand.Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = If(strcsrasinglecell, CObj(DBNull.Value))
+                    sqlCommand.Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = If(strcsrarisktype, CObj(DBNull.Value))
 
                     ' The affected-row count is not read. Any rejection by the database, such as a
                     ' constraint violation or a NULL sent to a NOT NULL column, throws here and is

@@ -356,9 +356,7 @@ Partial Friend NotInheritable Class clsinmate
                     insertNewRecord.Parameters.Add("@sex", SqlDbType.VarChar).Value = strsex
                 End If
 
-                ' Unlike most fields, this value is assigned without a Nothing check, so Nothing
-                ' is sent as not supplied and the whole insert fails instead of storing NULL.
-                insertNewRecord.Parameters.Add("@dependencies", SqlDbType.VarChar).Value = strdependencies
+                insertNewRecord.Parameters.Add("@dependencies", SqlDbType.VarChar).Value = If(strdependencies, CObj(DBNull.Value))
                 ' intdependenciesnum is a plain Int32, so this column always receives a number; a
                 ' caller with no count stores 0, never NULL.
                 insertNewRecord.Parameters.Add("@dependenciesnum", SqlDbType.Int).Value = intdependenciesnum
@@ -912,10 +910,8 @@ Partial Friend NotInheritable Class clsinmate
                     insertNewRecord.Parameters.Add("@csrasignoffduedate", SqlDbType.DateTime).Value = dtcsrasignoffduedate
                 End If
 
-                ' As with the dependencies field, these last two values are assigned without a
-                ' Nothing check, so Nothing makes the insert fail instead of storing NULL.
-                insertNewRecord.Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = strcsrasinglecell
-                insertNewRecord.Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = strcsrarisktype
+                insertNewRecord.Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = If(strcsrasinglecell, CObj(DBNull.Value))
+                insertNewRecord.Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = If(strcsrarisktype, CObj(DBNull.Value))
 
                 ' execute insert command
                 insertNewRecord.ExecuteNonQuery()

@@ -719,7 +719,7 @@ Partial Friend NotInheritable Class clsinmate
                     Else
                         .Parameters.Add("@sex", SqlDbType.VarChar).Value = strsex
                     End If
-                    .Parameters.Add("@dependencies", SqlDbType.VarChar).Value = strdependencies
+                    .Parameters.Add("@dependencies", SqlDbType.VarChar).Value = If(strdependencies, CObj(DBNull.Value))
                     ' dependenciesnum is a plain Integer, so it is always bound and never NULL. A
                     ' count of 0 is written as 0, and nothing here checks it against the
                     ' dependencies text.
@@ -1197,8 +1197,8 @@ Partial Friend NotInheritable Class clsinmate
                     Else
                         .Parameters.Add("@csrasignoffduedate", SqlDbType.DateTime).Value = dtcsrasignoffduedate
                     End If
-                    .Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = strcsrasinglecell
-                    .Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = strcsrarisktype
+                    .Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = If(strcsrasinglecell, CObj(DBNull.Value))
+                    .Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = If(strcsrarisktype, CObj(DBNull.Value))
 
                     ' The row count that ExecuteNonQuery returns is discarded. Success means only
                     ' that the statement ran without error. A duplicate key or another constraint

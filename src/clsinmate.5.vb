@@ -276,11 +276,7 @@ Partial Friend NotInheritable Class clsinmate
                     Else
                         .Parameters.Add("@sex", SqlDbType.VarChar).Value = strsex
                     End If
-                    ' Unlike the surrounding fields, dependencies has no Nothing-to-DBNull
-                    ' mapping. SqlClient treats a parameter whose Value is Nothing as not
-                    ' supplied, and the server then rejects the whole statement. Callers must
-                    ' therefore pass a string here, though it may be empty.
-                    .Parameters.Add("@dependencies", SqlDbType.VarChar).Value = strdependencies
+                    .Parameters.Add("@dependencies", SqlDbType.VarChar).Value = If(strdependencies, CObj(DBNull.Value))
                     ' intdependenciesnum is a plain Integer, so this column always receives a
                     ' number and never NULL. A caller with nothing to report passes 0, and 0 is
                     ' what gets stored.
@@ -734,11 +730,8 @@ Partial Friend NotInheritable Class clsinmate
                     Else
                         .Parameters.Add("@csrasignoffduedate", SqlDbType.DateTime).Value = dtcsrasignoffduedate
                     End If
-                    ' csrasinglecell and csrarisktype are bound with no Nothing check, just like
-                    ' dependencies. Passing Nothing for either one makes the insert fail, so
-                    ' callers must supply a string, which may be empty.
-                    .Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = strcsrasinglecell
-                    .Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = strcsrarisktype
+                    .Parameters.Add("@csrasinglecell", SqlDbType.VarChar).Value = If(strcsrasinglecell, CObj(DBNull.Value))
+                    .Parameters.Add("@csrarisktype", SqlDbType.VarChar).Value = If(strcsrarisktype, CObj(DBNull.Value))
 
                     ' Insert the record.
                     .ExecuteNonQuery()

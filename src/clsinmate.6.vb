@@ -688,7 +688,7 @@ Partial Friend Class clsinmate
                                 End If
 
                                 ' dependencies value.
-                                dtChanges.Rows(0)("dependencies") = strdependencies
+                                dtChanges.Rows(0)("dependencies") = If(strdependencies, CObj(DBNull.Value))
 
                                 ' dependenciesnum value.
                                 dtChanges.Rows(0)("dependenciesnum") = intdependenciesnum
@@ -1331,10 +1331,10 @@ Partial Friend Class clsinmate
                                 End If
 
                                 ' csrasinglecell value.
-                                dtChanges.Rows(0)("csrasinglecell") = strcsrasinglecell
+                                dtChanges.Rows(0)("csrasinglecell") = If(strcsrasinglecell, CObj(DBNull.Value))
 
                                 ' csrarisktype value.
-                                dtChanges.Rows(0)("csrarisktype") = strcsrarisktype
+                                dtChanges.Rows(0)("csrarisktype") = If(strcsrarisktype, CObj(DBNull.Value))
 
                                 ' Every column was assigned above, so the row is marked Modified
                                 ' and the adapter sends one UPDATE for it. The command builder

@@ -259,7 +259,7 @@ Partial Friend NotInheritable Class clsinmate
                             If dtconfirmdate Is Nothing Then datatable.Rows(0).Item("confirmdate") = DBNull.Value Else datatable.Rows(0).Item("confirmdate") = dtconfirmdate
                             If strchildcare Is Nothing Then datatable.Rows(0).Item("childcare") = DBNull.Value Else datatable.Rows(0).Item("childcare") = strchildcare
                             If strsex Is Nothing Then datatable.Rows(0).Item("sex") = DBNull.Value Else datatable.Rows(0).Item("sex") = strsex
-                            datatable.Rows(0).Item("dependencies") = strdependencies
+                            If strdependencies Is Nothing Then datatable.Rows(0).Item("dependencies") = DBNull.Value Else datatable.Rows(0).Item("dependencies") = strdependencies
                             ' intdependenciesnum is a plain Integer, so this column always
                             ' receives a number. 0 is stored as 0 and never as NULL.
                             datatable.Rows(0).Item("dependenciesnum") = intdependenciesnum
@@ -370,8 +370,8 @@ Partial Friend NotInheritable Class clsinmate
                             If strsmartcarddisabled Is Nothing Then datatable.Rows(0).Item("smartcarddisabled") = DBNull.Value Else datatable.Rows(0).Item("smartcarddisabled") = strsmartcarddisabled
                             If dtcsradate Is Nothing Then datatable.Rows(0).Item("csradate") = DBNull.Value Else datatable.Rows(0).Item("csradate") = dtcsradate
                             If dtcsrasignoffduedate Is Nothing Then datatable.Rows(0).Item("csrasignoffduedate") = DBNull.Value Else datatable.Rows(0).Item("csrasignoffduedate") = dtcsrasignoffduedate
-                            datatable.Rows(0).Item("csrasinglecell") = strcsrasinglecell
-                            datatable.Rows(0).Item("csrarisktype") = strcsrarisktype
+                            If strcsrasinglecell Is Nothing Then datatable.Rows(0).Item("csrasinglecell") = DBNull.Value Else datatable.Rows(0).Item("csrasinglecell") = strcsrasinglecell
+                            If strcsrarisktype Is Nothing Then datatable.Rows(0).Item("csrarisktype") = DBNull.Value Else datatable.Rows(0).Item("csrarisktype") = strcsrarisktype
                             ' The assignments above change the filled row from Unchanged to
                             ' Modified, and Update sends the generated UPDATE only for Modified
                             ' rows. It has to come after every assignment, because later changes

@@ -9,6 +9,8 @@ Partial Class frmCMSPickSlipReportViewer
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            ' The report document is released with the form, after printing or viewing.
+            If disposing AndAlso m_rdReport IsNot Nothing Then m_rdReport.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

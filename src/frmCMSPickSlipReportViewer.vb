@@ -101,8 +101,6 @@ Public Class frmCMSPickSlipReportViewer
         m_rdReport.PrintOptions.PaperSize = PaperSize.DefaultPaperSize
         ' One copy, not collated; start and end page 0 print every page.
         m_rdReport.PrintToPrinter(1, False, 0, 0)
-        ' The document is released here, so it cannot be printed or shown again from this form.
-        m_rdReport.Dispose()
     End Sub
 
 #End Region
@@ -158,7 +156,7 @@ Public Class frmCMSPickSlipReportViewer
             paramField.ApplyCurrentValues(paramFieldValues)
 
             'Receipt Numbers
-            Dim arrReceiptNos As String() = m_strReceiptNos.Split(","c)
+            Dim arrReceiptNos As String() = If(m_strReceiptNos, "").Split(","c)
             Dim strReceiptNosLine1 As String = ""
             Dim strReceiptNosLine2 As String = ""
 
@@ -246,7 +244,7 @@ Public Class frmCMSPickSlipReportViewer
             WindowState = FormWindowState.Maximized
 
         Catch x As System.Exception
-
+            MessageBox.Show(x.Message)
         End Try
     End Sub
 

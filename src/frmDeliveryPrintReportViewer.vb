@@ -164,7 +164,7 @@ Public Class frmDeliveryPrintReportViewer
             WindowState = FormWindowState.Maximized
 
         Catch x As System.Exception
-
+            MessageBox.Show(x.Message)
         End Try
 
     End Sub

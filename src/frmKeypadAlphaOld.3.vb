@@ -83,9 +83,9 @@ Partial Public Class frmKeypadAlphaOld
         'Turn the backcolour back to information mode first
         txtText.BackColor = Color.FromKnownColor(KnownColor.Window)
 
-        ' At position 0 this branch is skipped, even with a selection, and the press falls through
+        ' At position 0 with no selection there is nothing to remove, and the press falls through
         ' to the key lookup below.
-        If butButton Is butBackspace AndAlso intLastPos > 0 Then
+        If butButton Is butBackspace AndAlso (intLastPos > 0 OrElse txtText.SelectionLength > 0) Then
             'Backspace requested and not at beginning of text
             If txtText.SelectionLength > 0 Then
                 'Backspace with selected text; delete text
@@ -214,7 +214,7 @@ Partial Public Class frmKeypadAlphaOld
     Private Sub frmKeypadAlpha_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The constructor sets the label directly rather than through Prompt, so the height for
         ' the initial prompt is set here.
-        Me.Height = IIf(String.IsNullOrEmpty(lblPrompt.Text), 326, 359)
+        Me.Height = IIf(String.IsNullOrEmpty(lblPrompt.Text), 326, 355)
     End Sub
 
     Private Sub txtText_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtText.KeyPress

@@ -16,6 +16,10 @@ Public Class frmOrderHistory
     Private m_dateTo As Date
     Private m_strBlock As String
     Private m_WatingStatus As frmWatingStatus
+    ''' <summary>
+    ''' The slips that Print Receipt could not print, each with its error, shown once it is done.
+    ''' </summary>
+    Private m_strPrintFailures As String
 #End Region
 
 #Region "Private Function"
@@ -190,14 +194,15 @@ Public Class frmOrderHistory
             Dim dtSource As DataTable
             Dim decSpend As Decimal
 
-            ' Any failure in this block ends the search with no message and leaves the grid bound
-            ' to its previous data. The outer Finally still restores the cursor.
+            ' Any failure in this block ends the search with its message and an empty grid, so no
+            ' rows of an earlier search are left to print. The outer Finally still restores the
+            ' cursor.
             Try
                 Cursor = Cursors.WaitCursor
                 m_dateFrom = cboStartDate.Value
                 m_dateTo = cboStartDate.Value
 
-                dtStartDate = Date.Parse(cboStartDate.Value.ToShortDateString & " 00:00:01")
+                dtStartDate = Date.Parse(cboStartDate.Value.ToShortDateString & " 00:00:00")
                 dtEndDate = Date.Parse(cboStartDate.Value.ToShortDateString & " 23:59:59")
 
                 strblock = cboBlock.SelectedValue.ToString
@@ -272,6 +277,8 @@ Public Class frmOrderHistory
                 End If
 
             Catch ex As Exception
+                dgView.DataSource = Nothing
+                MessageBox.Show(ex.Message)
             End Try
         Finally
             Cursor = Cursors.Default
@@ -330,6 +337,7 @@ Public Class frmOrderHistory
                     bgwPrintReceipt.RunWorkerAsync()
 
                     m_WatingStatus.ShowDialog()
+                    If m_strPrintFailures <> "" Then MessageBox.Show(m_strPrintFailures)
                 End If
         End Select
     End Sub
@@ -339,6 +347,7 @@ Public Class frmOrderHistory
         Dim intCount As Integer = 0
         Dim intRecordCount As Integer = dgView.Selected.Rows.Count
         Dim dateStart As Date = Date.Now
+        m_strPrintFailures = ""
 
         For Each rowSelected As Infragistics.Win.UltraWinGrid.UltraGridRow In dgView.Selected.Rows
 
@@ -354,8 +363,8 @@ Public Class frmOrderHistory
                 Dim strInmateNumber As String
                 Dim strSlipNo As String
                 Dim strReceiptNo As String
-                ' A slip that fails is skipped without a message, and the loop moves on to the
-                ' next selected row.
+                ' A slip that fails is skipped and named once all are done, and the loop moves on
+                ' to the next selected row.
                 Try
                     intInmateID = rowSelected.Cells("imsurn").Value
                     strReceiptNo = rowSelected.Cells("receiptno").Value
@@ -366,10 +375,11 @@ Public Class frmOrderHistory
                     ProcessReport(strReceiptNo, intInmateID, strInmateNumber, strInmateName, strSlipNo, False)
 
                 Catch ex As Exception
-
+                    m_strPrintFailures &= strSlipNo & ": " & ex.Message & vbCrLf
                 End Try
             End If
             intCount = intCount + 1
+            bgwPrintReceipt.ReportProgress(intCount * 100 / intRecordCount)
         Next
     End Sub
 

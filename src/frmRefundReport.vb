@@ -70,7 +70,7 @@ Public Class frmRefundReport
         gridReport.DisplayLayout.Bands(0).SortedColumns.Add("Block", False, True)
         gridReport.DisplayLayout.Bands(0).SortedColumns.Add("Name", False, True)
 
-        gridReport.Rows.ExpandAll(False)
+        gridReport.Rows.ExpandAll(True)
     End Sub
 
     Private Sub btnPrintPreview_Click(sender As Object, e As EventArgs) Handles btnPrintPreview.Click

@@ -9,6 +9,8 @@ Partial Class frmRefundReportViewer
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
+            ' The report document is released with the form, whether or not it was printed.
+            If disposing AndAlso m_rdReport IsNot Nothing Then m_rdReport.Dispose()
         Finally
             MyBase.Dispose(disposing)
         End Try

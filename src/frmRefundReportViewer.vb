@@ -121,7 +121,7 @@ Public Class frmRefundReportViewer
             crvReport.Refresh()
             Me.WindowState = FormWindowState.Maximized
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class

@@ -176,7 +176,7 @@ Public Class frmReportViewer
             crvReport.Refresh()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class

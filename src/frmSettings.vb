@@ -303,11 +303,16 @@ Public Class frmSettings
     End Sub
 
     ''' <summary>
-    ''' btnOK has DialogResult OK. When SaveSettings throws, the success message is not shown.
+    ''' btnOK has DialogResult OK. When SaveSettings throws, its error is shown instead of the
+    ''' success message.
     ''' </summary>
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        SaveSettings()
-        MessageBox.Show("Save successfully!")
+        Try
+            SaveSettings()
+            MessageBox.Show("Save successfully!")
+        Catch ex As Exception
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
 
     Private Sub frmSettings_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

@@ -208,7 +208,7 @@ Partial Class frmUnprocessedReport
         '
         'cboEndDate
         '
-        Me.cboEndDate.CustomFormat = "dd/MM/yyyy hh:mm"
+        Me.cboEndDate.CustomFormat = "dd/MM/yyyy hh:mm tt"
         Me.cboEndDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboEndDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cboEndDate.Location = New System.Drawing.Point(116, 108)
@@ -218,7 +218,7 @@ Partial Class frmUnprocessedReport
         '
         'cboStartDate
         '
-        Me.cboStartDate.CustomFormat = "dd/MM/yyyy hh:mm"
+        Me.cboStartDate.CustomFormat = "dd/MM/yyyy hh:mm tt"
         Me.cboStartDate.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.cboStartDate.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.cboStartDate.Location = New System.Drawing.Point(116, 76)

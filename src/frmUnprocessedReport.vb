@@ -86,8 +86,9 @@ Public Class frmUnprocessedReport
         gridReport.DisplayLayout.Bands(0).SortedColumns.Add("Name", False, True)
         gridReport.DisplayLayout.Bands(0).Columns("prisonnumber").Hidden = True
 
-        ' The group rows start collapsed, so they are expanded to show every order.
-        gridReport.Rows.ExpandAll(False)
+        ' The group rows start collapsed, so they are expanded, nested groups too, to show every
+        ' order.
+        gridReport.Rows.ExpandAll(True)
     End Sub
 
     Private Sub btnPrintPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrintPreview.Click

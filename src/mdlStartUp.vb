@@ -4,7 +4,7 @@ Module mdlStartUp
     Sub Main()
         Try
 
-            ' Runs before the menu opens; a failed kill skips the menu and shows only the error.
+            ' Runs before the menu opens.
             KillProces()
             Application.Run(New frmMenu)
 
@@ -18,12 +18,16 @@ Module mdlStartUp
         Dim prcs() = Process.GetProcesses
 
         For Each prc As Process In prcs
-            If prc.ProcessName = Process.GetCurrentProcess.ProcessName Then
-                ' Excludes this copy.
-                If prc.Id <> Process.GetCurrentProcess.Id Then
-                    prc.Kill()
+            ' A process that has exited, or that this user may not end, is passed over.
+            Try
+                If prc.ProcessName = Process.GetCurrentProcess.ProcessName Then
+                    ' Excludes this copy.
+                    If prc.Id <> Process.GetCurrentProcess.Id Then
+                        prc.Kill()
+                    End If
                 End If
-            End If
+            Catch ex As Exception
+            End Try
         Next
 
     End Sub

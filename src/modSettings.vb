@@ -65,8 +65,7 @@ Public Class clsSettings
 
 
     ''' <summary>
-    ''' Writes this instance to the shared settings file. Any error is swallowed, so the caller
-    ''' cannot tell a save failed.
+    ''' Writes this instance to the shared settings file. Any error reaches the caller.
     ''' </summary>
     Public Sub SaveSettings()
         Try
@@ -90,6 +89,7 @@ Public Class clsSettings
                 FSt.Close()
             End Using
         Catch
+            Throw
         End Try
     End Sub
 
@@ -118,6 +118,7 @@ Public Class clsSettings
                 FSt.Close()
             End Using
         Catch
+            Throw
         End Try
     End Sub
 
@@ -145,6 +146,7 @@ Public Class clsSettings
                 FSt.Close()
             End Using
         Catch
+            Throw
         End Try
     End Sub
 
@@ -173,6 +175,7 @@ Public Class clsSettings
                 FSt.Close()
             End Using
         Catch
+            Throw
         End Try
     End Sub
 
@@ -193,7 +196,7 @@ Public Class clsSettings
             ' If the File exists, then load the file
             If objInfo.Exists = True Then
                 Dim XmlSer As XmlSerializer
-                Using FSt As New FileStream(objInfo.FullName, FileMode.Open)
+                Using FSt As New FileStream(objInfo.FullName, FileMode.Open, FileAccess.Read)
                     ' Set up the xml serializer
                     XmlSer = New XmlSerializer(GetType(clsSettings))
 
@@ -236,7 +239,7 @@ Public Class clsSettings
             ' If the File exists, then load the file
             If objInfo.Exists = True Then
                 Dim XmlSer As XmlSerializer
-                Using FSt As New FileStream(objInfo.FullName, FileMode.Open)
+                Using FSt As New FileStream(objInfo.FullName, FileMode.Open, FileAccess.Read)
                     ' Set up the xml serializer
                     XmlSer = New XmlSerializer(GetType(clsSettings))
 

@@ -130,6 +130,42 @@ Public Class OrderHistoryTests
     End Sub
 
     <Fact>
+    Public Sub PrintReceiptNamesASlipThatFailedAndPrintsTheOthers()
+        Dim dialogs As List(Of String) = Nothing
+        Ui.Run(Sub()
+                   Using form As New frmOrderHistory
+                       form.Show()
+                       Search(form, 0)
+                       form.chkSelectAll.Checked = True
+                       ' Slip S2's order loses its lines after the search.
+                       Db.Exec("DELETE FROM receiptdetails WHERE receiptno = 103")
+                       dialogs = Ui.WithDialogs(Sub() ClickItem(form, "Print Receipt"),
+                                                Sub(f)
+                                                    If Not TypeOf f Is frmWatingStatus Then f.Close()
+                                                End Sub, leaveOpen:=True)
+                   End Using
+               End Sub)
+        Assert.Equal(2, dialogs.Count)
+        Assert.StartsWith("S2: ", dialogs(1))
+        Assert.Contains("Parameter SlipNo = S1", Spool.Printed("PickSlip"))
+        Assert.DoesNotContain("Parameter SlipNo = S2", Spool.Printed("PickSlip"))
+    End Sub
+
+    <Fact>
+    Public Sub ASearchThatFailsShowsTheErrorAndLeavesNoRowsToPrint()
+        Ui.Run(Sub()
+                   Using form As New frmOrderHistory
+                       form.Show()
+                       Search(form, 0)
+                       Db.Exec("DELETE FROM receiptdetails WHERE receiptno = 103")
+                       Dim messages = Ui.WithDialogs(Sub() Search(form, 0))
+                       Assert.Single(messages)
+                       Assert.Equal(0, Grid(form).Rows.Count)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ClickingARowAfterSelectAllLeavesOnlyThatRowToPrint()
         Ui.Run(Sub()
                    Using form As New frmOrderHistory
@@ -160,13 +196,14 @@ Public Class OrderHistoryTests
                                           Dim viewer = DirectCast(f, frmCMSPickSlipReportViewer)
                                           shown = viewer.crvReport.Text
                                           viewer.btnPrintReceipt.PerformClick()
+                                          viewer.btnPrintReceipt.PerformClick()
                                           viewer.btnClose.PerformClick()
                                       End Sub)
                    End Using
                End Sub)
         Assert.Contains("Parameter SlipNo = S2", shown)
         Assert.Contains("Row: ItemDesc=Soap; Quantity=2; Price=4", shown)
-        Assert.Contains("Parameter SlipNo = S2", Spool.Printed("PickSlip"))
+        Assert.Equal(2, Spool.Printed("PickSlip").Split({"Parameter SlipNo = S2"}, StringSplitOptions.None).Length - 1)
     End Sub
 
 End Class

@@ -30,6 +30,10 @@ Public Class PickingSlipTests
                    Using keypad As New frmKeypadAlphaOld("Enter Picking Slip No:")
                        keypad.Show()
                        Dim text As TextBox = Ui.Control(Of TextBox)(keypad, "txtText")
+                       ' A value set selects all, and backspace removes the selection.
+                       keypad.Value = "zz"
+                       Press(keypad, "butBackspace")
+                       Assert.Equal("", keypad.Value)
                        keypad.Value = "ad"
                        text.Select(1, 0)
                        Press(keypad, "but58")

@@ -53,6 +53,7 @@ Public Class ReportTests
                        form.Show()
                        Assert.Equal(Date.Today.AddDays(-7).AddHours(6).AddMinutes(30), form.cboStartDate.Value)
                        Assert.Equal(Date.Today.AddHours(22), form.cboEndDate.Value)
+                       Assert.Equal(Date.Today.AddHours(22).ToString("dd/MM/yyyy hh:mm tt"), form.cboEndDate.Text)
                        Assert.Equal({"A", "B"}, CType(form.cboBlock.DataSource, DataTable).Rows.Cast(Of DataRow)().Select(Function(r) r(0)))
                        form.cboBlock.SelectedValue = "A"
                        form.btnSearch.PerformClick()

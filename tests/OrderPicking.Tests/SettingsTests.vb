@@ -53,6 +53,22 @@ Public Class SettingsTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub OkWithAnEmptyBaudRateShowsTheErrorAndSavesNothing()
+        Ui.Run(Sub()
+                   Ui.KeepSettings(Sub()
+                                       Dim saved As String = IO.File.ReadAllText(clsSettings.SettingsFile)
+                                       Using settings As New frmSettings
+                                           settings.Show()
+                                           settings.cmbScannerBaudRate.SelectedIndex = -1
+                                           Dim messages = Ui.WithDialogs(Sub() settings.btnOK.PerformClick())
+                                           Assert.Contains("Integer", messages.Single())
+                                       End Using
+                                       Assert.Equal(saved, IO.File.ReadAllText(clsSettings.SettingsFile))
+                                   End Sub)
+               End Sub)
+    End Sub
+
     ''' <summary>
     ''' Clicks Test Connection of the CMS database group and returns the messages it shows.
     ''' </summary>
@@ -135,6 +151,28 @@ Public Class SettingsTests
         Assert.True(read.Wait(5000))
         Assert.Equal(AscW("D"), CInt(received(0)))
         device.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub ScannerGoodReadAndErrorBeepCommandsEndInACarriageReturn()
+        Dim device As New IO.FileStream("/tmp/scanner-device", IO.FileMode.Open, IO.FileAccess.Read)
+        Ui.Run(Sub()
+                   Using scanner As New clsScanner("/dev/ttyUSB9", 9600, IO.Ports.Parity.None, 8, IO.Ports.StopBits.One, Handshake.None)
+                       scanner.Open()
+                       scanner.EmitGoodRead()
+                       scanner.EmitErrorBeep()
+                       scanner.Close()
+                   End Using
+               End Sub)
+        Dim expected As String = "#@101008" & vbCr & "#@////" & vbCr & "#@109999" & vbCr
+        Dim received(expected.Length - 1) As Byte, count As Integer
+        While count < received.Length
+            Dim read = device.ReadAsync(received, count, received.Length - count)
+            Assert.True(read.Wait(5000))
+            count += read.Result
+        End While
+        device.Dispose()
+        Assert.Equal(expected, Text.Encoding.ASCII.GetString(received))
     End Sub
 
     <Fact>
