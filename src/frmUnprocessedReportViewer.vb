@@ -30,4 +30,9 @@ Public Class frmUnprocessedReportViewer
         Me.WindowState = FormWindowState.Maximized
     End Sub
 
+    Private Sub frmUnprocessedReportViewer_FormClosed(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles Me.FormClosed
+        ' The report document is released with the form, as in the other viewers.
+        m_rdReport.Dispose()
+    End Sub
+
 End Class
