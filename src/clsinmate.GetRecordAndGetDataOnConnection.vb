@@ -25,7 +25,7 @@ Partial Friend NotInheritable Class clsinmate
         Dim strSql As String
         Dim conData As SqlClient.SqlConnection
         Dim sdaData As SqlClient.SqlDataAdapter
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
 
         ' Any failure is rethrown as ApplicationException naming this method, with the original
         ' exception as InnerException. This covers a failed Open, an unknown column or a timeout.
@@ -58,16 +58,16 @@ Partial Friend NotInheritable Class clsinmate
                 conData.Open()
 
                 ' Get a SqlCommand for the query
-                cmdBuilder = New SqlClient.SqlCommand(strSql, conData)
+                cmdSelect = New SqlClient.SqlCommand(strSql, conData)
                 ' AddWithValue takes the SQL type from the Int32 argument, so @imsurn is sent as
                 ' an int.
-                Using (cmdBuilder)
+                Using (cmdSelect)
 
                     ' Set the parameter values
-                    cmdBuilder.Parameters.AddWithValue("@imsurn", intimsurn)
+                    cmdSelect.Parameters.AddWithValue("@imsurn", intimsurn)
 
                     ' Get a SqlDataAdapter for the inmate
-                    sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                    sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                     ' Fill into a DataSet with no source table name adds the rows as a table named
                     ' "Table", so callers should reach it as Tables(0).
                     Using (sdaData)
@@ -118,12 +118,12 @@ Partial Friend NotInheritable Class clsinmate
         ' because the WHERE clause takes the column from that name. With no parameters there is no
         ' WHERE, and the whole table is returned.
         Dim dsData As DataSet
-        Dim alParamList As List(Of String)
+        Dim lstWhereClause As List(Of String)
         Dim prmCurrent As SqlClient.SqlParameter
         Dim strSql As String
         Dim conData As SqlClient.SqlConnection
         Dim sdaData As SqlClient.SqlDataAdapter
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
 
         ' For example, parameters named @surname and @liveinmate give " WHERE [surname] = @surname
         ' AND [liveinmate] = @liveinmate". Trim strips "@" from both ends of the name, and the
@@ -132,7 +132,7 @@ Partial Friend NotInheritable Class clsinmate
         ' surfaces as the ApplicationException below.
         Try
             ' Initialise the list for the SQL parameters
-            alParamList = New List(Of String)
+            lstWhereClause = New List(Of String)
 
             ' SQL statement 
             strSql = "SELECT [imsurn], [prisonnumber], [surname], [forenames], [dob], [addressline1], [addressline2], " & _
@@ -155,15 +155,15 @@ Partial Friend NotInheritable Class clsinmate
             For Each prmCurrent In aspParams
 
                 ' Add to the list
-                alParamList.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
+                lstWhereClause.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
 
             Next prmCurrent
 
             ' Any parameters?
-            If alParamList.Count > 0 Then
+            If lstWhereClause.Count > 0 Then
 
                 ' Add the WHERE to the statement including the parameters and values
-                strSql &= " WHERE " & Join(alParamList.ToArray, " AND ")
+                strSql &= " WHERE " & Join(lstWhereClause.ToArray, " AND ")
 
             End If
 
@@ -175,18 +175,18 @@ Partial Friend NotInheritable Class clsinmate
                 conData.Open()
 
                 ' Get a SqlCommand for the query
-                cmdBuilder = New SqlClient.SqlCommand(strSql, conData)
+                cmdSelect = New SqlClient.SqlCommand(strSql, conData)
                 ' AddRange adds the caller's own SqlParameter objects, and they stay in this
                 ' command's collection after the call. A SqlParameter can belong to only one
                 ' collection at a time. So each call needs newly built parameters rather than ones
                 ' already passed to an earlier call.
-                Using (cmdBuilder)
+                Using (cmdSelect)
 
                     ' Set the parameter values
-                    cmdBuilder.Parameters.AddRange(aspParams)
+                    cmdSelect.Parameters.AddRange(aspParams)
 
                     ' Get a SqlDataAdapter for the inmate
-                    sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                    sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                     ' With no table name given, Fill names the result table "Table" here as well.
                     Using (sdaData)
 
@@ -233,7 +233,7 @@ Partial Friend NotInheritable Class clsinmate
         ' the table is empty.
         Dim drData As DataRow
         Dim strSql As String
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
         Dim sdaData As SqlClient.SqlDataAdapter
         Dim dtbData As DataTable
 
@@ -261,13 +261,13 @@ Partial Friend NotInheritable Class clsinmate
                 "FROM [inmate]"
 
             ' Get a SqlCommand for the query
-            cmdBuilder = New SqlClient.SqlCommand(strSql, scConnection)
+            cmdSelect = New SqlClient.SqlCommand(strSql, scConnection)
             ' If the caller's connection has a pending local transaction, this command has no
             ' Transaction set, so Fill throws. That surfaces as the ApplicationException below.
-            Using (cmdBuilder)
+            Using (cmdSelect)
 
                 ' Get a SqlDataAdapter for the inmate
-                sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                 Using (sdaData)
 
                     ' Create the DataTable
@@ -322,10 +322,10 @@ Partial Friend NotInheritable Class clsinmate
         ' match, only one is returned, and with no ORDER BY which one is not fixed. The result is
         ' Nothing when none match or when the table is empty.
         Dim drData As DataRow
-        Dim alPARAMList As List(Of String)
+        Dim lstWhereClause As List(Of String)
         Dim prmCurrent As SqlClient.SqlParameter
         Dim strSql As String
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
         Dim sdaData As SqlClient.SqlDataAdapter
         Dim dtbData As DataTable
 
@@ -336,7 +336,7 @@ Partial Friend NotInheritable Class clsinmate
         ' an inmate column name. An empty array reads the whole table and returns its first row.
         Try
             ' Initialise the list for the SQL parameters
-            alPARAMList = New List(Of String)
+            lstWhereClause = New List(Of String)
 
             ' Initialise the SQL statement 
             strSql = "SELECT [imsurn], [prisonnumber], [surname], [forenames], [dob], [addressline1], [addressline2], " & _
@@ -359,30 +359,30 @@ Partial Friend NotInheritable Class clsinmate
             For Each prmCurrent In aspParams
 
                 ' Add to the List
-                alPARAMList.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
+                lstWhereClause.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
 
             Next prmCurrent
 
             ' Any parameters?
-            If alPARAMList.Count > 0 Then
+            If lstWhereClause.Count > 0 Then
 
                 ' Add the WHERE to the statement including the parameters and values
-                strSql &= " WHERE " & Join(alPARAMList.ToArray, " AND ")
+                strSql &= " WHERE " & Join(lstWhereClause.ToArray, " AND ")
 
             End If
 
             ' Get a SqlCommand for the query
-            cmdBuilder = New SqlClient.SqlCommand(strSql, scConnection)
+            cmdSelect = New SqlClient.SqlCommand(strSql, scConnection)
             ' The caller's parameters join this command's collection and cannot be passed again to
             ' another call. As with the other overloads taking scConnection, a pending transaction
             ' on the connection makes Fill throw.
-            Using (cmdBuilder)
+            Using (cmdSelect)
 
                 ' Set the parameter values
-                cmdBuilder.Parameters.AddRange(aspParams)
+                cmdSelect.Parameters.AddRange(aspParams)
 
                 ' Get a SqlDataAdapter for the SQL statement
-                sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                 ' Rows are matched with "=", so a parameter holding DBNull does not select rows
                 ' whose column is NULL under the default ANSI_NULLS setting.
                 Using (sdaData)
@@ -435,7 +435,7 @@ Partial Friend NotInheritable Class clsinmate
         ' Nothing.
         Dim dtbData As DataTable
         Dim strSql As String
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
         Dim sdaData As SqlClient.SqlDataAdapter
 
         ' Any failure comes back as ApplicationException naming this method, with the original
@@ -459,13 +459,13 @@ Partial Friend NotInheritable Class clsinmate
                 "FROM [inmate]"
 
             ' Get a SqlCommand for the query
-            cmdBuilder = New SqlClient.SqlCommand(strSql, scConnection)
+            cmdSelect = New SqlClient.SqlCommand(strSql, scConnection)
             ' A pending local transaction on scConnection makes Fill throw, because this command
             ' has no Transaction assigned.
-            Using (cmdBuilder)
+            Using (cmdSelect)
 
                 ' Get a SqlDataAdapter for the inmate
-                sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                 ' The returned DataTable is not disposed here, and the caller owns it from this
                 ' point.
                 Using (sdaData)
@@ -508,10 +508,10 @@ Partial Friend NotInheritable Class clsinmate
         ' connection. The result table is named "inmate". No parameters gives the whole table. No
         ' match gives an empty table with its columns, never Nothing.
         Dim dtbData As DataTable
-        Dim alParamList As List(Of String)
+        Dim lstWhereClause As List(Of String)
         Dim prmCurrent As SqlClient.SqlParameter
         Dim strSql As String
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
         Dim sdaData As SqlClient.SqlDataAdapter
 
         ' The WHERE clause is built from the parameter names as in GetRecord. For example, a
@@ -519,7 +519,7 @@ Partial Friend NotInheritable Class clsinmate
         ' parameter name must therefore start with "@" and name an inmate column.
         Try
             ' Initialise the list for the SQL parameters
-            alParamList = New List(Of String)
+            lstWhereClause = New List(Of String)
 
             ' SQL statement 
             strSql = "SELECT [imsurn], [prisonnumber], [surname], [forenames], [dob], [addressline1], [addressline2], " & _
@@ -542,29 +542,29 @@ Partial Friend NotInheritable Class clsinmate
             For Each prmCurrent In aspParams
 
                 ' Add to the list
-                alParamList.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
+                lstWhereClause.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
 
             Next prmCurrent
 
             ' Any parameters?
-            If alParamList.Count > 0 Then
+            If lstWhereClause.Count > 0 Then
 
                 ' Add the WHERE to the statement including the parameters and values
-                strSql &= " WHERE " & Join(alParamList.ToArray, " AND ")
+                strSql &= " WHERE " & Join(lstWhereClause.ToArray, " AND ")
 
             End If
 
             ' Get a SqlCommand for the query
-            cmdBuilder = New SqlClient.SqlCommand(strSql, scConnection)
+            cmdSelect = New SqlClient.SqlCommand(strSql, scConnection)
             ' The parameter objects are attached to this command and remain there after it is
             ' disposed. So the caller must build new ones for any later call.
-            Using (cmdBuilder)
+            Using (cmdSelect)
 
                 ' Set the parameter values
-                cmdBuilder.Parameters.AddRange(aspParams)
+                cmdSelect.Parameters.AddRange(aspParams)
 
                 ' Get a SqlDataAdapter for the inmate
-                sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                 Using (sdaData)
 
                     ' Create the DataTable
@@ -603,7 +603,7 @@ Partial Friend NotInheritable Class clsinmate
         ' should use Tables(0).
         Dim dsData As DataSet
         Dim strSql As String
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
         Dim sdaData As SqlClient.SqlDataAdapter
 
         ' Errors are rethrown as ApplicationException naming this method, with the original as
@@ -627,13 +627,13 @@ Partial Friend NotInheritable Class clsinmate
                 "FROM [inmate]"
 
             ' Get a SqlCommand for the query
-            cmdBuilder = New SqlClient.SqlCommand(strSql, scConnection)
+            cmdSelect = New SqlClient.SqlCommand(strSql, scConnection)
             ' As with the other overloads taking scConnection, a pending transaction on the
             ' connection makes Fill throw.
-            Using (cmdBuilder)
+            Using (cmdSelect)
 
                 ' Get a SqlDataAdapter for the inmate
-                sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                 Using (sdaData)
 
                     ' Create the DataSet
@@ -674,10 +674,10 @@ Partial Friend NotInheritable Class clsinmate
         ' "@" plus an inmate column name, and all are joined with AND. An empty array returns the
         ' whole table. The one table in the result is named "Table".
         Dim dsData As DataSet
-        Dim alParamList As List(Of String)
+        Dim lstWhereClause As List(Of String)
         Dim prmCurrent As SqlClient.SqlParameter
         Dim strSql As String
-        Dim cmdBuilder As SqlClient.SqlCommand
+        Dim cmdSelect As SqlClient.SqlCommand
         Dim sdaData As SqlClient.SqlDataAdapter
 
         ' The WHERE clause is built as in GetRecord. For example, @surname and @forenames give "
@@ -685,7 +685,7 @@ Partial Friend NotInheritable Class clsinmate
         ' the array ends in the ApplicationException below.
         Try
             ' Initialise the list for the SQL parameters
-            alParamList = New List(Of String)
+            lstWhereClause = New List(Of String)
 
             ' SQL statement 
             strSql = "SELECT [imsurn], [prisonnumber], [surname], [forenames], [dob], [addressline1], [addressline2], " & _
@@ -708,29 +708,29 @@ Partial Friend NotInheritable Class clsinmate
             For Each prmCurrent In aspParams
 
                 ' Add to the list
-                alParamList.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
+                lstWhereClause.Add("[" & prmCurrent.ParameterName.Trim("@"c) & "] = " & prmCurrent.ParameterName)
 
             Next prmCurrent
 
             ' Any parameters?
-            If alParamList.Count > 0 Then
+            If lstWhereClause.Count > 0 Then
 
                 ' Add the WHERE to the statement including the parameters and values
-                strSql &= " WHERE " & Join(alParamList.ToArray, " AND ")
+                strSql &= " WHERE " & Join(lstWhereClause.ToArray, " AND ")
 
             End If
 
             ' Get a SqlCommand for the query
-            cmdBuilder = New SqlClient.SqlCommand(strSql, scConnection)
+            cmdSelect = New SqlClient.SqlCommand(strSql, scConnection)
             ' The caller's SqlParameter objects are added to this command and stay there. Reusing
             ' them in another call fails, so fresh ones are needed each time.
-            Using (cmdBuilder)
+            Using (cmdSelect)
 
                 ' Set the parameter values
-                cmdBuilder.Parameters.AddRange(aspParams)
+                cmdSelect.Parameters.AddRange(aspParams)
 
                 ' Get a SqlDataAdapter for the inmate
-                sdaData = New SqlClient.SqlDataAdapter(cmdBuilder)
+                sdaData = New SqlClient.SqlDataAdapter(cmdSelect)
                 ' Fill with no table name adds the rows as "Table", the same as the unfiltered
                 ' DataSet overload.
                 Using (sdaData)

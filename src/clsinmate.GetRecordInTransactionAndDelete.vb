@@ -198,7 +198,7 @@ Partial Friend NotInheritable Class clsinmate
 
         Try
 
-            Dim lstParameters As New List(Of String)
+            Dim lstWhereClause As New List(Of String)
             Dim strSQL As String = ""
             ' This column list must stay identical to the one in the key-based GetRecord, so both
             ' overloads return DataSets of the same shape for the same bindings.
@@ -347,15 +347,15 @@ Partial Friend NotInheritable Class clsinmate
             ' "[surname] = @surname". Every filter is an equality test, so a parameter whose value
             ' is DBNull.Value matches no rows, because "column = NULL" is never true.
             For Each spParam As SqlClient.SqlParameter In aspParams
-                lstParameters.Add("[" & spParam.ParameterName.Trim("@"c) & "] = " & spParam.ParameterName)
+                lstWhereClause.Add("[" & spParam.ParameterName.Trim("@"c) & "] = " & spParam.ParameterName)
             Next
 
             ' With no parameters no WHERE clause is added, and the whole inmate table is returned.
-            If lstParameters.Count > 0 Then
+            If lstWhereClause.Count > 0 Then
                 ' Filters are joined with AND, so a row must match every parameter. Two parameters
                 ' with the same name produce a duplicate clause, and SqlClient rejects the
                 ' duplicate parameter.
-                strSQL = strSQL & " WHERE " & Join(lstParameters.ToArray, " AND ")
+                strSQL = strSQL & " WHERE " & Join(lstWhereClause.ToArray, " AND ")
             End If
 
             Using scCommand As New SqlClient.SqlCommand(strSQL, scConnection, stTransaction)

@@ -7,7 +7,7 @@ Imports System.Data.SqlClient
 
 Partial Friend NotInheritable Class clsinmate
 
-#Region " Insurupdate method "
+#Region " Insert method "
 
     ' *********************************************************************************
     '  Insert

@@ -8,7 +8,7 @@ Partial Friend Class clsinmate
     ''' <summary>
     ''' Update a row in the inmate table.
     ''' </summary>
-    ''' <param name="intimsurn">New value for the imsurn column.</param>
+    ''' <param name="intimsurn">imsurn of the record to update.</param>
     ''' <param name="strprisonnumber">New value for the prisonnumber column.  Can be NULL.</param>
     ''' <param name="strsurname">New value for the surname column.  Can be NULL.</param>
     ''' <param name="strforenames">New value for the forenames column.  Can be NULL.</param>

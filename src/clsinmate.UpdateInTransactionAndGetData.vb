@@ -54,7 +54,7 @@ Partial Friend NotInheritable Class clsinmate
                     ' The builder stays in scope around daAdapter.Update because it supplies the
                     ' generated UPDATE command when Update runs. If it is disposed earlier, the
                     ' adapter has no update command to use.
-                    Using cmbCommand As New SqlClient.SqlCommandBuilder(daAdapter)
+                    Using cbCommands As New SqlClient.SqlCommandBuilder(daAdapter)
                         ' This table only carries the row between the fill and the update, and it
                         ' is not returned.
                         dtTable = New DataTable("inmate")
