@@ -13,7 +13,7 @@ Public Class frmSelectPickingSlip
     Private Sub txtPickingSlipNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtPickingSlipNo.Click
         ' The keypad starts from the current text, and the box changes only when the keypad
         ' returns OK.
-        Using frm = New frmKeypadAlphaOld("Enter Picking Slip No:")
+        Using frm = New frmKeypadAlpha("Enter Picking Slip No:")
             frm.Value = txtPickingSlipNo.Text
 
             If frm.ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -18,7 +18,7 @@ Public Class PickingSlipTests
         Db.Receipt(302, 1, Date.Now, Nothing, slip, "TEA", 3, 1D)
     End Sub
 
-    Private Shared Sub Press(ByVal keypad As frmKeypadAlphaOld, ByVal ParamArray keys() As String)
+    Private Shared Sub Press(ByVal keypad As frmKeypadAlpha, ByVal ParamArray keys() As String)
         For Each key As String In keys
             keypad.Controls.OfType(Of Button)().First(Function(b) b.Name = key).PerformClick()
         Next
@@ -27,7 +27,7 @@ Public Class PickingSlipTests
     <Fact>
     Public Sub KeypadTypesAtTheCaretInTheCaseThatShiftAndCapsShow()
         Ui.Run(Sub()
-                   Using keypad As New frmKeypadAlphaOld("Enter Picking Slip No:")
+                   Using keypad As New frmKeypadAlpha("Enter Picking Slip No:")
                        keypad.Show()
                        Dim text As TextBox = Ui.Control(Of TextBox)(keypad, "txtText")
                        ' A value set selects all, and backspace removes the selection.
@@ -84,8 +84,8 @@ Public Class PickingSlipTests
                                    Dim click As MethodInfo = GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
                                    click.Invoke(DirectCast(f, frmSelectPickingSlip).txtPickingSlipNo, {EventArgs.Empty})
                                    DirectCast(f, frmSelectPickingSlip).btnOK.PerformClick()
-                               ElseIf TypeOf f Is frmKeypadAlphaOld Then
-                                   Dim keypad = DirectCast(f, frmKeypadAlphaOld)
+                               ElseIf TypeOf f Is frmKeypadAlpha Then
+                                   Dim keypad = DirectCast(f, frmKeypadAlpha)
                                    keypad.chkCaps.Checked = True
                                    Press(keypad, "but39", "but22", "butEnter")
                                Else

@@ -1,4 +1,4 @@
-Partial Class frmKeypadAlphaOld
+Partial Class frmKeypadAlpha
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents but15 As System.Windows.Forms.Button

@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class frmKeypadAlphaOld
+Partial Public Class frmKeypadAlpha
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.

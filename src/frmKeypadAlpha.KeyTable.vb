@@ -1,4 +1,4 @@
-Partial Public Class frmKeypadAlphaOld
+Partial Public Class frmKeypadAlpha
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
