@@ -1,11 +1,6 @@
 Partial Public Class frmKeypadAlpha
     Inherits System.Windows.Forms.Form
 
-#Region "Instance Data"
-
-
-#End Region
-
 #Region "Constructors"
 
     Public Sub New(ByVal strPrompt As String, ByVal blnIsPassword As Boolean)
@@ -214,7 +209,7 @@ Partial Public Class frmKeypadAlpha
     Private Sub frmKeypadAlpha_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ' The constructor sets the label directly rather than through Prompt, so the height for
         ' the initial prompt is set here.
-        Me.Height = IIf(String.IsNullOrEmpty(lblPrompt.Text), 326, 355)
+        Me.Height = If(String.IsNullOrEmpty(lblPrompt.Text), 326, 355)
     End Sub
 
     Private Sub txtText_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtText.KeyPress
