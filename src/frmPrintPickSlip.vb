@@ -28,8 +28,7 @@ Public Class frmPrintPickSlip
 
         Try
             Dim OrderNosWhere As String = "Where ( "
-            Dim gOrderNos1str As String = ""
-            Dim HasItemsOnDifferentDay As Boolean = False
+            Dim strOrderNos As String = ""
             gPickedOrderIDs1 = New Specialized.StringCollection
             gPickedOrderIDs2 = New Specialized.StringCollection
             Me.lblPrisonerName.Text = gOrderPrisonerName1
@@ -42,22 +41,21 @@ Public Class frmPrintPickSlip
                 Dim OrderNoValue As String = Long.Parse(OrderNo, Globalization.NumberStyles.Integer, Globalization.CultureInfo.InvariantCulture).ToString(Globalization.CultureInfo.InvariantCulture)
                 If indx = gOrderNos1.Count - 1 Then
                     OrderNosWhere += "rd.receiptno=" & OrderNoValue
-                    gOrderNos1str += OrderNo
+                    strOrderNos += OrderNo
                 Else
                     OrderNosWhere += "rd.receiptno=" & OrderNoValue & " Or "
-                    gOrderNos1str += OrderNo & ", "
+                    strOrderNos += OrderNo & ", "
                 End If
             Next
-            Dim orderList As Specialized.StringCollection = gOrderNos1
-            Me.rtbOrderNo.Text = gOrderNos1str
-            Dim DT1 As DataTable = clsreceiptdetails.GetPickSlipData(OrderNosWhere)
-            Dim DV5 As DataTable = clsreceiptdetails.GetReceiptNoList(OrderNosWhere)
-            If DV5.Rows.Count > 0 Then
+            Me.rtbOrderNo.Text = strOrderNos
+            Dim dtPickSlip As DataTable = clsreceiptdetails.GetPickSlipData(OrderNosWhere)
+            Dim dtReceiptNos As DataTable = clsreceiptdetails.GetReceiptNoList(OrderNosWhere)
+            If dtReceiptNos.Rows.Count > 0 Then
                 ' The input list stays on screen only when the lookup returns no rows.
                 Me.rtbOrderNo.Text = ""
-                Dim CNT As Integer = DV5.Rows.Count
+                Dim CNT As Integer = dtReceiptNos.Rows.Count
                 For indx As Integer = 0 To CNT - 1
-                    Dim rw As DataRow = DV5.Rows(indx)
+                    Dim rw As DataRow = dtReceiptNos.Rows(indx)
                     If indx = CNT - 1 Then
                         Me.rtbOrderNo.AppendText(rw("receiptno"))
                     Else
@@ -66,22 +64,18 @@ Public Class frmPrintPickSlip
                 Next
             End If
             gOrderNos1IgnoredRefundedItem = Me.rtbOrderNo.Text
-            Dim ColorIndex As Boolean = False
             Dim BarCodeCNT As Integer = 0
-            For Each r As DataRow In DT1.Rows
+            For Each r As DataRow In dtPickSlip.Rows
                 ' Appending "" makes a DBNull barcode compare equal to "", so null and empty
                 ' barcodes both get a temporary one.
                 If r.Item("Item Barcode") & "" = "" Then
-                    If Not ColorIndex Then
-                        ColorIndex = True
-                    End If
                     BarCodeCNT += 1
                     ' Numbering restarts at 1 on each load and is appended without padding: the
                     ' 1st is "Temp0001", the 10th "Temp00010".
                     r.Item("Item Barcode") = "Temp000" & BarCodeCNT
                 End If
             Next
-            gridDetail.DataSource = DT1
+            gridDetail.DataSource = dtPickSlip
             gridDetail.DisplayLayout.Bands(0).Columns("Item Code").Hidden = True
         Catch ex As Exception
             MessageBox.Show(ex.Message)

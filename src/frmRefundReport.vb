@@ -1,10 +1,7 @@
 Public Class frmRefundReport
-    Dim c_pdSetup As New System.Drawing.Printing.PrintDocument
-
     Private Sub frmRefundReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Me.Text = Application.ProductName + " - Report   Version - " + Application.ProductVersion
         Dim dtNow As DateTime = DateTime.Now
-        Dim intWkNumber As Integer = CInt(dtNow.DayOfWeek)
         Dim dtStartDate As Date = DateAdd("d", -7, dtNow)
         Dim dtEndDate As Date = CDate(dtNow.ToShortDateString)
 

@@ -10,7 +10,6 @@ Public Class frmSettings
 
     '---Objects
     Private WithEvents m_sScanner As clsScanner
-    Private WithEvents m_sScanner2 As clsScanner
 
 #Region "Scanner Test"
 
@@ -267,12 +266,12 @@ Public Class frmSettings
     ''' Returns the index of the first item whose text equals strValue, or -1.
     ''' </summary>
     Private Function GetComboValueIndex(ByVal cmbCombo As ComboBox, ByVal strValue As String) As Integer
-        Dim lngLoop As Integer
-        For lngLoop = 0 To cmbCombo.Items.Count - 1
+        Dim intIndex As Integer
+        For intIndex = 0 To cmbCombo.Items.Count - 1
             ' Items are only ever strings here, and Equals is exact and case-sensitive. No match
             ' returns -1, and setting SelectedIndex to -1 leaves the combo with no selection.
-            If CType(cmbCombo.Items(lngLoop), String).Equals(strValue) Then
-                Return lngLoop
+            If CType(cmbCombo.Items(intIndex), String).Equals(strValue) Then
+                Return intIndex
             End If
         Next
         Return -1
@@ -333,8 +332,8 @@ Public Class frmSettings
 
     Private Sub butDatabaseTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles butDatabaseTest.Click
 
-        ' Each check focuses the empty field and stops at the first gap, so the test runs only
-        ' when all four are filled.
+        ' Each check focuses the empty field and stops at the first empty one, so the test
+        ' runs only when all four are filled.
         If Me.cmbDatabaseServer.Text.Length = 0 Then
             MsgBox("Please select a server.", MsgBoxStyle.Critical)
             Me.cmbDatabaseServer.Focus()
@@ -360,7 +359,7 @@ Public Class frmSettings
         End If
 
         Dim sqlConnStringBuilder As SqlConnectionStringBuilder
-        Dim m_sqlConnection As SqlConnection
+        Dim scConnection As SqlConnection
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -374,9 +373,9 @@ Public Class frmSettings
 
             ' Only Open is tested. Using disposes the connection straight away, and the Catch
             ' shows any failure, including a bad connection string.
-            m_sqlConnection = New SqlClient.SqlConnection(sqlConnStringBuilder.ConnectionString)
-            Using m_sqlConnection
-                m_sqlConnection.Open()
+            scConnection = New SqlClient.SqlConnection(sqlConnStringBuilder.ConnectionString)
+            Using scConnection
+                scConnection.Open()
             End Using
 
             MsgBox("Connection successful!")
@@ -417,7 +416,7 @@ Public Class frmSettings
         End If
 
         Dim sqlConnStringBuilder As SqlConnectionStringBuilder
-        Dim m_sqlConnection As SqlConnection
+        Dim scConnection As SqlConnection
 
         Me.Cursor = Cursors.WaitCursor
 
@@ -429,9 +428,9 @@ Public Class frmSettings
             sqlConnStringBuilder.DataSource = Me.cmbDatabaseServerPicking.Text
             sqlConnStringBuilder.InitialCatalog = Me.cmbDatabaseDatastorePicking.Text
 
-            m_sqlConnection = New SqlClient.SqlConnection(sqlConnStringBuilder.ConnectionString)
-            Using m_sqlConnection
-                m_sqlConnection.Open()
+            scConnection = New SqlClient.SqlConnection(sqlConnStringBuilder.ConnectionString)
+            Using scConnection
+                scConnection.Open()
             End Using
 
             MsgBox("Connection successful!")

@@ -5,13 +5,10 @@ Imports Infragistics.Win.UltraWinGrid
 
 Public Class frmUnprocessedReport
 
-    Private c_pdSetup As New System.Drawing.Printing.PrintDocument
-
-    Private Sub frmReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUnprocessedReport_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = Application.ProductName & " - Report   Version - " & Application.ProductVersion
 
         Dim currentDateTime As DateTime = DateTime.Now
-        Dim intDayOfWeek As Integer = currentDateTime.DayOfWeek
 
         Dim startDate As DateTime = DateAdd("d", -7, currentDateTime)
         Dim endDate As DateTime = currentDateTime.ToShortDateString()
@@ -133,16 +130,15 @@ Public Class frmUnprocessedReport
 
         If Not dtOrder Is Nothing AndAlso dtOrder.Rows.Count > 0 Then
             For Each oOrder In dtOrder.Rows
-                Dim oOrderHeader As DataRow = oOrder
                 nRow = dsReport.UnprocessedOrder.NewUnprocessedOrderRow
-                nRow("BlockName") = oOrderHeader("Block")
-                nRow("PrisonerName") = oOrderHeader("Name")
-                nRow("ReceiptNo") = oOrderHeader("Order No")
-                nRow("ItemName") = oOrderHeader("Item Name")
-                nRow("OrderedQty") = oOrderHeader("Ordered Qty")
+                nRow("BlockName") = oOrder("Block")
+                nRow("PrisonerName") = oOrder("Name")
+                nRow("ReceiptNo") = oOrder("Order No")
+                nRow("ItemName") = oOrder("Item Name")
+                nRow("OrderedQty") = oOrder("Ordered Qty")
                 ' The date is stored as text already formatted for the report, parsed back with
                 ' the current culture.
-                nRow("OrderedDate") = DateTime.Parse(oOrderHeader("Ordered Date").ToString).ToString("dd/MM/yyyy hh:mm tt")
+                nRow("OrderedDate") = DateTime.Parse(oOrder("Ordered Date").ToString).ToString("dd/MM/yyyy hh:mm tt")
                 dsReport.UnprocessedOrder.AddUnprocessedOrderRow(nRow)
             Next
 
