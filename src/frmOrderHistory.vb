@@ -32,15 +32,13 @@ Public Class frmOrderHistory
         Dim dr As dsDeliveryPrintReport.DeliveryPrintReportRow
         If (Not dtSource Is Nothing AndAlso dtSource.Rows.Count > 0) Then
             For Each row As DataRow In dtSource.Rows
-                Dim r As DataRow = row
                 dr = rDetailsInfos.DeliveryPrintReport.NewDeliveryPrintReportRow
-                dr("Block") = r("House Block")
-                dr("Surname") = r("Surname")
-                dr("InmateNumber") = r("Toms_ID")
-                dr("Spend") = r("Spend")
-                dr("SlipNo") = r("Slip No")
+                dr("Block") = row("House Block")
+                dr("Surname") = row("Surname")
+                dr("InmateNumber") = row("Toms_ID")
+                dr("Spend") = row("Spend")
+                dr("SlipNo") = row("Slip No")
                 rDetailsInfos.DeliveryPrintReport.AddDeliveryPrintReportRow(dr)
-                r = Nothing
             Next
         End If
 
@@ -65,45 +63,41 @@ Public Class frmOrderHistory
         If (Not dtSource Is Nothing AndAlso dtSource.Rows.Count > 0) Then
 
             For Each row As DataRow In dtSource.Rows
-                Dim r As DataRow = row
-                Dim strItem As String = CStr(r("itemcategory"))
+                Dim strItem As String = CStr(row("itemcategory"))
 
                 Dim intQuantity As Integer
-                intQuantity = CInt(r("Total Ordered Qty"))
+                intQuantity = CInt(row("Total Ordered Qty"))
 
                 If (intQuantity > 0) Then
                     'This is for special items: Magazine, Newspapers, Broadsheet etc.
                     If (strItem = "Magazines/ Papers - Weekly") Then
 
                         drSpecial = tbSpecial.NewRow
-                        drSpecial("ItemDesc") = r("Description")
+                        drSpecial("ItemDesc") = row("Description")
                         drSpecial("Quantity") = intQuantity
-                        drSpecial("Price") = r("Spend")
+                        drSpecial("Price") = row("Spend")
                         tbSpecial.Rows.Add(drSpecial)
 
                     Else 'Fix for incorrect picking slip when there are two records on same item but different item category
                         dr = rDetailsInfos.CMSPickingSlip.NewCMSPickingSlipRow
-                        dr("ItemDesc") = r("Description")
+                        dr("ItemDesc") = row("Description")
                         dr("Quantity") = intQuantity
-                        dr("Price") = r("Spend")
+                        dr("Price") = row("Spend")
                         rDetailsInfos.CMSPickingSlip.AddCMSPickingSlipRow(dr)
                     End If
                 End If
 
-                r = Nothing
             Next
 
         End If
 
         If (Not tbSpecial Is Nothing AndAlso tbSpecial.Rows.Count > 0) Then
             For Each row As DataRow In tbSpecial.Rows
-                Dim r As DataRow = row
                 dr = rDetailsInfos.CMSPickingSlip.NewCMSPickingSlipRow
-                dr("ItemDesc") = r("ItemDesc")
-                dr("Quantity") = r("Quantity")
-                dr("Price") = r("Price")
+                dr("ItemDesc") = row("ItemDesc")
+                dr("Quantity") = row("Quantity")
+                dr("Price") = row("Price")
                 rDetailsInfos.CMSPickingSlip.AddCMSPickingSlipRow(dr)
-                r = Nothing
             Next
         End If
 
@@ -187,8 +181,6 @@ Public Class frmOrderHistory
             Dim dtStartDate As Date
             Dim dtEndDate As Date
             Dim strReceiptNo() As String
-            Dim factor As DataRow
-            Dim imsum As Integer
             Dim strWhere1 As String
             Dim strPartial As String
             Dim dtSource As DataTable
@@ -223,9 +215,7 @@ Public Class frmOrderHistory
                 ' delivery report total both show this recalculated figure.
                 For Each row As DataRow In m_dtDeliveryPrintReport.Rows
 
-                    factor = row
-                    imsum = factor("imsurn")
-                    strReceiptNo = CStr(factor("receiptno")).Split(",")
+                    strReceiptNo = CStr(row("receiptno")).Split(",")
 
                     strWhere1 = "Where ( "
 
@@ -250,7 +240,7 @@ Public Class frmOrderHistory
                         'get the modified spend
                         dtSource = clsreceiptdetails.GetCMSPickSlipDetail(strWhere1)
                         decSpend = dtSource.Compute("Sum(Spend)", "")
-                        factor("Spend") = decSpend
+                        row("Spend") = decSpend
                     End If
 
 
@@ -285,7 +275,7 @@ Public Class frmOrderHistory
         End Try
     End Sub
 
-    Private Sub frmOrderSelection_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmOrderHistory_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Try
 
             cboBlock.DataSource = clsresidencerooms.GetDataTable
@@ -346,7 +336,6 @@ Public Class frmOrderHistory
     Private Sub bgwPrintReceipt_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgwPrintReceipt.DoWork
         Dim intCount As Integer = 0
         Dim intRecordCount As Integer = dgView.Selected.Rows.Count
-        Dim dateStart As Date = Date.Now
         m_strPrintFailures = ""
 
         For Each rowSelected As Infragistics.Win.UltraWinGrid.UltraGridRow In dgView.Selected.Rows
