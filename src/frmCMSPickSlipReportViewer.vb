@@ -234,7 +234,7 @@ Public Class frmCMSPickSlipReportViewer
 
 #Region " Form Events "
 
-    Private Sub frmReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmCMSPickSlipReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             ' Hides the side panel and shows the report already built in the constructor.

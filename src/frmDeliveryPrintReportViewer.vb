@@ -154,7 +154,7 @@ Public Class frmDeliveryPrintReportViewer
 
 #Region " Form Events "
 
-    Private Sub frmReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmDeliveryPrintReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
 
             ' Hides the side panel and binds the report loaded in the constructor.

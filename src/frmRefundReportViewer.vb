@@ -114,7 +114,7 @@ Public Class frmRefundReportViewer
 
     End Sub
 
-    Private Sub frmReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRefundReportViewer_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             crvReport.ToolPanelView = CrystalDecisions.Windows.Forms.ToolPanelViewType.None
             crvReport.ReportSource = m_rdReport

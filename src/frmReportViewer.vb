@@ -64,8 +64,6 @@ Public Class frmReportViewer
     ''' </summary>
     Private Sub Apply()
 
-        Dim oPrintDoc As New System.Drawing.Printing.PrintDocument
-
         Try
             With m_rdReport.PrintOptions
                 .PaperOrientation = PaperOrientation.Landscape
@@ -102,11 +100,11 @@ Public Class frmReportViewer
             Dim objParameterFieldDefinitions As ParameterFieldDefinitions
             Dim objParameterFieldDefinition As ParameterFieldDefinition
             Dim objParameterValues As ParameterValues = New ParameterValues
-            Dim myRepo As New CrystalDecisions.CrystalReports.Engine.ReportDocument
+            Dim rdSubreport As ReportDocument
             ' The report file must contain a subreport named "BodyPickslip.rpt"; the main report
             ' itself gets no data source.
-            myRepo = m_rdReport.OpenSubreport("BodyPickslip.rpt")
-            myRepo.SetDataSource(m_dsSource.Tables(0).DefaultView)
+            rdSubreport = m_rdReport.OpenSubreport("BodyPickslip.rpt")
+            rdSubreport.SetDataSource(m_dsSource.Tables(0).DefaultView)
 
             ' Parameter names differ from field names: m_strPrisonName fills "Name",
             ' m_strPrisonNumber fills "PrisonerCode" and m_strReceiptNos fills "OrdersNo". All
