@@ -121,7 +121,7 @@ Class clsScanner
     ''' <summary>
     ''' This runs on a SerialPort worker thread, never on the UI thread.
     ''' </summary>
-    Private Sub m_objComPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles m_spComPort.DataReceived
+    Private Sub m_spComPort_DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles m_spComPort.DataReceived
         ' If BytesToRead is 0 the array is empty (0 To -1) and nothing is appended.
         Dim bytRead(0 To m_spComPort.BytesToRead - 1) As Byte
         ' Read the data from the scanner

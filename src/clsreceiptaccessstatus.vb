@@ -437,9 +437,9 @@ Friend NotInheritable Class clsreceiptaccessstatus
                                     If sp.Value Is Nothing Then
                                         ' Trim strips "@" from both ends of the name, so
                                         ' "@createddate" and "createddate" select the same column.
-                                        dt.Rows(0)(sp.ParameterName.Trim(CChar("@"))) = DBNull.Value
+                                        dt.Rows(0)(sp.ParameterName.Trim("@"c)) = DBNull.Value
                                     Else
-                                        dt.Rows(0)(sp.ParameterName.Trim(CChar("@"))) = sp.Value
+                                        dt.Rows(0)(sp.ParameterName.Trim("@"c)) = sp.Value
                                     End If
                                 Next
                                 sdaAdapter.Update(dt)
@@ -543,9 +543,9 @@ Friend NotInheritable Class clsreceiptaccessstatus
                             ' Columns not named in aspParams keep the values read by Fill.
                             For Each sp As SqlParameter In aspParams
                                 If sp.Value Is Nothing Then
-                                    dt.Rows(0)(sp.ParameterName.Trim(CChar("@"))) = DBNull.Value
+                                    dt.Rows(0)(sp.ParameterName.Trim("@"c)) = DBNull.Value
                                 Else
-                                    dt.Rows(0)(sp.ParameterName.Trim(CChar("@"))) = sp.Value
+                                    dt.Rows(0)(sp.ParameterName.Trim("@"c)) = sp.Value
                                 End If
                             Next
                             sdaAdapter.Update(dt)
@@ -642,9 +642,9 @@ Friend NotInheritable Class clsreceiptaccessstatus
                         If dt.Rows.Count > 0 Then
                             For Each sp As SqlParameter In aspParams
                                 If sp.Value Is Nothing Then
-                                    dt.Rows(0)(sp.ParameterName.Trim(CChar("@"))) = DBNull.Value
+                                    dt.Rows(0)(sp.ParameterName.Trim("@"c)) = DBNull.Value
                                 Else
-                                    dt.Rows(0)(sp.ParameterName.Trim(CChar("@"))) = sp.Value
+                                    dt.Rows(0)(sp.ParameterName.Trim("@"c)) = sp.Value
                                 End If
                             Next
                             sdaAdapter.Update(dt)
@@ -719,7 +719,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim datDataRow As DataRow = Nothing
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -729,14 +729,14 @@ Friend NotInheritable Class clsreceiptaccessstatus
                 ' Each parameter becomes one equality test named after itself, so "@isaccessed"
                 ' gives "[isaccessed] = @isaccessed". Its name, without the "@", must therefore be
                 ' a column of the table.
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
+            If lstWhere.Count > 0 Then
                 ' The tests are joined with AND. Two parameters give "... WHERE [isaccessed] =
                 ' @isaccessed AND [createddate] = @createddate". With no parameters, no WHERE is
                 ' added and every row is read.
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the connection and the command to execute
@@ -832,7 +832,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dtDataTable As DataTable
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -841,11 +841,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' As in GetDataRow, each parameter name must be a column of the table, and the
             ' parameters cannot be reused in a later call.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the connection and the command to execute
@@ -936,7 +936,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dsDataSet As DataSet
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -944,11 +944,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
 
             ' The same rules for parameter names and reuse apply as in GetDataRow.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the connection and the command to execute
@@ -1043,7 +1043,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dsDataSet As DataSet
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1052,11 +1052,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' Despite the overload name, every row matching all the parameters is returned, not
             ' just one.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the connection and the command to execute
@@ -1139,7 +1139,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim datDataRow As DataRow = Nothing
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1148,11 +1148,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' Parameter names follow the same rule as the overloads that open their own
             ' connection.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1226,7 +1226,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dtDataTable As DataTable
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1235,11 +1235,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' Each name becomes a column test joined with AND. The same SqlParameter instances
             ' cannot be added to another command afterwards.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1307,7 +1307,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dsDataSet As DataSet
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1316,11 +1316,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' The filter is built exactly as in the other list overloads. With no parameters, the
             ' whole table is returned.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1395,7 +1395,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dsDataSet As DataSet
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1403,11 +1403,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
 
             ' All rows matching every parameter are returned in one "Table".
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1484,7 +1484,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim datDataRow As DataRow = Nothing
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1493,11 +1493,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' Parameter names must be table columns. The instances are attached to this command
             ' and cannot be passed again.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1574,7 +1574,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dtDataTable As DataTable
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1583,11 +1583,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
             ' The filter is built from the parameter names as above, and the read is enlisted in
             ' stTransaction.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1660,7 +1660,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dsDataSet As DataSet
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1668,11 +1668,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
 
             ' Names must be table columns, and a DBNull value matches no row under ANSI_NULLS.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
@@ -1748,7 +1748,7 @@ Friend NotInheritable Class clsreceiptaccessstatus
         Dim dsDataSet As DataSet
 
         Try
-            Dim aspList As New List(Of String)
+            Dim lstWhere As New List(Of String)
             Dim strSQL As String
 
             'Create the command text
@@ -1756,11 +1756,11 @@ Friend NotInheritable Class clsreceiptaccessstatus
 
             ' Every row matching all parameters is returned, read inside stTransaction.
             For Each sp As SqlParameter In aspParams
-                aspList.Add("[" & sp.ParameterName.Trim(CChar("@")) & "] = " & sp.ParameterName)
+                lstWhere.Add("[" & sp.ParameterName.Trim("@"c) & "] = " & sp.ParameterName)
             Next
 
-            If aspList.Count > 0 Then
-                strSQL &= " WHERE " & Join(aspList.ToArray, " AND ")
+            If lstWhere.Count > 0 Then
+                strSQL &= " WHERE " & Join(lstWhere.ToArray, " AND ")
             End If
 
             'Define the command to execute
