@@ -85,8 +85,6 @@ Public Class frmDeliveryPrintReportViewer
         m_rdReport.PrintOptions.PrinterName = m_strPrinter
         ' One copy, not collated; start and end page 0 print every page.
         m_rdReport.PrintToPrinter(1, False, 0, 0)
-        ' The document is released after printing and cannot be used again.
-        m_rdReport.Dispose()
     End Sub
 
 #End Region

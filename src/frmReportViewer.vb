@@ -84,9 +84,6 @@ Public Class frmReportViewer
         ' The printer is applied only here or through Printer; LoadReport does not set it.
         m_rdReport.PrintOptions.PrinterName = m_strPrinter
         m_rdReport.PrintToPrinter(1, False, 0, 0)
-        ' The report is disposed after printing, so it cannot be printed or shown again from this
-        ' form.
-        m_rdReport.Dispose()
     End Sub
 
     Private Sub LoadReport()
