@@ -68,115 +68,99 @@ Public Class clsSettings
     ''' Writes this instance to the shared settings file. Any error reaches the caller.
     ''' </summary>
     Public Sub SaveSettings()
-        Try
-            Dim objInfo As New FileInfo(SettingsFile)
+        Dim objInfo As New FileInfo(SettingsFile)
 
-            ' If the directory does not exist then create the user data directory
-            If objInfo.Directory.Exists = False Then
-                objInfo.Directory.Create()
-            End If
+        ' If the directory does not exist then create the user data directory
+        If objInfo.Directory.Exists = False Then
+            objInfo.Directory.Create()
+        End If
 
-            Dim XmlSer As XmlSerializer
-            ' FileMode.Create empties any existing file before writing begins.
-            Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
-                ' Set up the xml serializer
-                XmlSer = New XmlSerializer(GetType(clsSettings))
+        Dim XmlSer As XmlSerializer
+        ' FileMode.Create empties any existing file before writing begins.
+        Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
+            ' Set up the xml serializer
+            XmlSer = New XmlSerializer(GetType(clsSettings))
 
-                ' Write setting to the file
-                XmlSer.Serialize(FSt, Me)
+            ' Write setting to the file
+            XmlSer.Serialize(FSt, Me)
 
-                FSt.Flush()
-                FSt.Close()
-            End Using
-        Catch
-            Throw
-        End Try
+            FSt.Flush()
+            FSt.Close()
+        End Using
     End Sub
 
     ''' <summary>
     ''' Same as the instance version, but writes the given object instead of this one.
     ''' </summary>
     Public Shared Sub SaveSettings(ByVal objSettings As clsSettings)
-        Try
-            Dim objInfo As New FileInfo(SettingsFile)
+        Dim objInfo As New FileInfo(SettingsFile)
 
-            ' If the directory does not exist then create the user data directory
-            If objInfo.Directory.Exists = False Then
-                objInfo.Directory.Create()
-            End If
+        ' If the directory does not exist then create the user data directory
+        If objInfo.Directory.Exists = False Then
+            objInfo.Directory.Create()
+        End If
 
-            Dim XmlSer As XmlSerializer
-            Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
-                ' Set up the xml serializer
-                XmlSer = New XmlSerializer(GetType(clsSettings))
+        Dim XmlSer As XmlSerializer
+        Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
+            ' Set up the xml serializer
+            XmlSer = New XmlSerializer(GetType(clsSettings))
 
 
-                ' Write setting to the file
-                XmlSer.Serialize(FSt, objSettings)
+            ' Write setting to the file
+            XmlSer.Serialize(FSt, objSettings)
 
-                FSt.Flush()
-                FSt.Close()
-            End Using
-        Catch
-            Throw
-        End Try
+            FSt.Flush()
+            FSt.Close()
+        End Using
     End Sub
 
     ''' <summary>
     ''' Writes this instance to a caller-chosen path; the missing directory is created first.
     ''' </summary>
     Public Sub SaveSettings(ByVal strPath As String)
-        Try
-            Dim objInfo As New FileInfo(strPath)
+        Dim objInfo As New FileInfo(strPath)
 
-            ' If the directory does not exist then create the user data directory
-            If objInfo.Directory.Exists = False Then
-                objInfo.Directory.Create()
-            End If
+        ' If the directory does not exist then create the user data directory
+        If objInfo.Directory.Exists = False Then
+            objInfo.Directory.Create()
+        End If
 
-            Dim XmlSer As XmlSerializer
-            Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
-                ' Set up the xml serializer
-                XmlSer = New XmlSerializer(GetType(clsSettings))
+        Dim XmlSer As XmlSerializer
+        Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
+            ' Set up the xml serializer
+            XmlSer = New XmlSerializer(GetType(clsSettings))
 
-                ' Write setting to the file
-                XmlSer.Serialize(FSt, Me)
+            ' Write setting to the file
+            XmlSer.Serialize(FSt, Me)
 
-                FSt.Flush()
-                FSt.Close()
-            End Using
-        Catch
-            Throw
-        End Try
+            FSt.Flush()
+            FSt.Close()
+        End Using
     End Sub
 
     ''' <summary>
     ''' Writes the given object to a caller-chosen path.
     ''' </summary>
     Public Shared Sub SaveSettings(ByVal objSettings As clsSettings, ByVal strPath As String)
-        Try
-            Dim objInfo As New FileInfo(strPath)
+        Dim objInfo As New FileInfo(strPath)
 
-            ' If the directory does not exist then create the user data directory
-            If objInfo.Directory.Exists = False Then
-                objInfo.Directory.Create()
-            End If
+        ' If the directory does not exist then create the user data directory
+        If objInfo.Directory.Exists = False Then
+            objInfo.Directory.Create()
+        End If
 
-            Dim XmlSer As XmlSerializer
-            Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
-                ' Set up the xml serializer
-                XmlSer = New XmlSerializer(GetType(clsSettings))
+        Dim XmlSer As XmlSerializer
+        Using FSt As New FileStream(objInfo.FullName, FileMode.Create)
+            ' Set up the xml serializer
+            XmlSer = New XmlSerializer(GetType(clsSettings))
 
 
-                ' Write setting to the file
-                XmlSer.Serialize(FSt, objSettings)
+            ' Write setting to the file
+            XmlSer.Serialize(FSt, objSettings)
 
-                FSt.Flush()
-                FSt.Close()
-            End Using
-        Catch
-            Throw
-        End Try
+            FSt.Flush()
+            FSt.Close()
+        End Using
     End Sub
 
     ''' <summary>
